@@ -3,7 +3,7 @@ Imports Xunit
 
 Public Class SaveToDiskTests
     <Fact>
-    Public Sub WritesFirstMatchCaseInsensitivelyReplacingTheFile()
+    Public Sub WritesMatchCaseInsensitivelyReplacingTheFile()
         Dim target As String = Path.GetTempFileName()
         File.WriteAllText(target, New String("x"c, 1000))
         Program.Main({"pLACEHOLDER", target})
